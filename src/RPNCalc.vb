@@ -35,9 +35,7 @@ Public Class RPNCalc
         Dim postFixStack As New Stack
         Dim foundOperator As Boolean = False
         trimmedInput = txt_input.Text.Trim(" "c)
-        ' Splitting on single spaces turns doubled spaces into empty tokens, which fail conversion
-        ' to Decimal.
-        tokens = trimmedInput.Split(" "c)
+        tokens = trimmedInput.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
 
         Try
             For Each token As String In tokens
