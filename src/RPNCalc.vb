@@ -5,7 +5,7 @@ Public Class RPNCalc
         InitializeComponent()
     End Sub
 
-    Private Sub on_input_Focus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_input.Click
+    Private Sub on_input_Focus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_input.Enter
         txt_input.Clear()
     End Sub
 
@@ -78,6 +78,11 @@ Public Class RPNCalc
                 Return error_Renamed.Message
             End If
         End Try
+
+        ' Values left on the stack after the last operator mean too many operands.
+        If foundOperator AndAlso postFixStack.Count > 1 Then
+            Return "Invalid number of operators and/or operands"
+        End If
 
         ' Input without any operator, such as a lone number, gives the prompt instead of a value.
         If foundOperator Then

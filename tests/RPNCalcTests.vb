@@ -56,16 +56,21 @@ Public Class RPNCalcTests
     End Sub
 
     <Fact>
-    Public Sub ClickOnTheInput_ClearsIt()
+    Public Sub ClickIntoTheInput_ClearsItOnlyAsItGetsFocus()
         Using form As New RPNCalc()
-            Raise(form.txt_input, "OnClick", EventArgs.Empty)
+            form.Show()
+            form.txt_input.Select()
             Assert.Equal("", form.txt_input.Text)
+            form.txt_input.Text = "1 2 +"
+            Raise(form.txt_input, "OnClick", EventArgs.Empty)
+            Assert.Equal("1 2 +", form.txt_input.Text)
         End Using
     End Sub
 
     <Theory>
     <InlineData("", "Error invalid input: Cannot be blank")>
     <InlineData("1 +", "Invalid number of operators and/or operands")>
+    <InlineData("1 2 3 +", "Invalid number of operators and/or operands")>
     <InlineData("1 0 /", "Attempted to divide by zero.")>
     <InlineData("5", "Please enter valid input.")>
     <InlineData("x 1 +", "Input string was not in a correct format.")>
