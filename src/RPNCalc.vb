@@ -19,7 +19,7 @@ Public Class RPNCalc
         End If
     End Sub
 
-    Private Sub btn_DataGen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Calc.Click
+    Private Sub btn_Calc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Calc.Click
         If txt_input.Text.Length = 0 Then
             txt_Message.Text = "Error invalid input: Cannot be blank"
             Return
