@@ -70,12 +70,12 @@ Public Class RPNCalc
                 End Select
             Next
 
-        Catch error_Renamed As System.Exception
+        Catch ex As System.Exception
             'Catch the case where there are too many operators
-            If error_Renamed.Message.Equals("Stack empty.") Then
+            If ex.Message.Equals("Stack empty.") Then
                 Return "Invalid number of operators and/or operands"
             Else
-                Return error_Renamed.Message
+                Return ex.Message
             End If
         End Try
 
