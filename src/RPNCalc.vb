@@ -46,8 +46,8 @@ Public Class RPNCalc
                         postFixStack.Push(result)
                         foundOperator = True
                     Case "-"
-                        ' The top of the stack is the right operand, so it is popped first: "5 3
-                        ' -" gives 5 - 3 = 2.
+                        ' The top of the stack is the right operand, so it is popped first:
+                        ' "5 3 -" gives 5 - 3 = 2.
                         Dim rhs As Decimal = postFixStack.Pop
                         Dim lhs As Decimal = postFixStack.Pop
                         result = lhs - rhs
